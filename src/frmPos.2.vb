@@ -238,7 +238,7 @@ Partial Public Class frmPos
         ' Logo holds the image as base64 text. Empty means the default file is used.
         base64Logo = GetSetting("Garrarix_Vysor", "Counts", "Logo", "")
         Dim defaultImage As Image
-        Dim rutaPorDefecto As String = System.Environment.CurrentDirectory & "\Logo\"
+        Dim rutaPorDefecto As String = Path.Combine(System.Environment.CurrentDirectory, "Logo") & Path.DirectorySeparatorChar
         ' sin-logo.jpg is loaded even when a stored logo exists. It must be in the Logo folder
         ' under the current working directory, or the load fails.
         defaultImage = Image.FromFile(rutaPorDefecto & "sin-logo.jpg")
@@ -265,7 +265,7 @@ Partial Public Class frmPos
 
     End Sub
 
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         lblFecha.Text = Date.Now.ToLongDateString.ToUpper
         ' hh is the 12-hour clock, so tt is needed to tell AM from PM.
         lblHora.Text = Date.Now.ToString("hh:mm:ss tt").ToUpper

@@ -3,10 +3,10 @@ Imports System.IO
 Partial Public Class frmPos
     Inherits Form
 
-    Private Sub txtCodProd_KeyPress(sender As Object, e As KeyPressEventArgs)
-        Dim varRutaImagenes As String = Environment.CurrentDirectory & "\Imagen\"
+    Private Sub txtCodProd_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodProd.KeyPress
+        Dim varRutaImagenes As String = Path.Combine(Environment.CurrentDirectory, "Imagen") & Path.DirectorySeparatorChar
 
-        If rutaImagenes <> "" Then varRutaImagenes = rutaImagenes & "\"
+        If rutaImagenes <> "" Then varRutaImagenes = rutaImagenes & Path.DirectorySeparatorChar
 
         ' InStr returns the 1-based position of the typed character in this list, or 0 if it is
         ' absent. Any nonzero position counts as True, so every listed character is swallowed and
@@ -477,13 +477,14 @@ Partial Public Class frmPos
                                 sCadenaCodBar = MyReaderCOdBar.ReadLine()
                                 If txtCodProd.Text <> "" And sCadenaCodBar <> "" Then
                                     ' SACODBAR.TXT lines are split on ";" and field 1 is compared
-                                    ' to the scanned text. A non-empty line with no ";" throws
+                                    ' to the scanned text; field 0 is the product code it leads
+                                    ' to. A non-empty line with no ";" throws
                                     ' IndexOutOfRangeException.
                                     Dim arrCodBarra() As String = sCadenaCodBar.ToString.Split(";")
                                     If txtCodProd.Text = arrCodBarra(1) Then
                                         existe = 1
 
-                                        cod_prod = arrCodBarra(1)
+                                        cod_prod = arrCodBarra(0)
                                         Exit While
                                     End If
                                 End If

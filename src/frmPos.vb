@@ -90,7 +90,7 @@ Partial Public Class frmPos
     ''' Exit needs the permission dialog to end with OK; closing it with the window's close box
     ''' gives Cancel and keeps the screen running.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles cmdSalir.Click
         Dim frm As New frmLoginPermiso
         frm.ShowDialog()
 
@@ -100,5 +100,26 @@ Partial Public Class frmPos
             ' can still stop it.
             Application.Exit()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Once a result has stood for the "Timer" setting's time, the screen goes back to waiting as
+    ''' the designer shows it.
+    ''' </summary>
+    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
+        Timer2.Enabled = False
+        lblDescripcion.Text = "CONSULTE UN ARTICULO"
+        lblDescripcion.ForeColor = Color.FromArgb(192, 64, 0)
+        lblPvp.Text = "0,00"
+        lblIva.Text = "0,00"
+        lblTotal.Text = "0,00"
+        lblTotalUsd.Text = "0,00"
+        lblExistencia.Text = ""
+        lblMarca.Text = ""
+        lblUnidad.Text = ""
+        panelOferta.Visible = False
+        Dim varRutaImagenes As String = Path.Combine(Environment.CurrentDirectory, "Imagen")
+        If rutaImagenes <> "" Then varRutaImagenes = rutaImagenes
+        PictureBox3.BackgroundImage = Image.FromFile(Path.Combine(varRutaImagenes, "producto-sin-imagen.png"))
     End Sub
 End Class
