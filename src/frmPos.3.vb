@@ -450,9 +450,8 @@ Partial Public Class frmPos
                     Dim sArchivo As String = Environment.CurrentDirectory & "\OffLine\SAPROD.TXT"
                     Dim sArchivo2 As String = Environment.CurrentDirectory & "\OffLine\SACODBAR.TXT"
                     Dim sArchivo3 As String = Environment.CurrentDirectory & "\OffLine\SATAXPRD.TXT"
-                    ' Windows paths are case-insensitive, so "Offline" and "OffLine" name the same
-                    ' folder.
-                    Dim sArchivo4 As String = Environment.CurrentDirectory & "\Offline\OFERTA.TXT"
+                    ' One spelling of the folder for all four files: Mono's paths are case-sensitive.
+                    Dim sArchivo4 As String = Environment.CurrentDirectory & "\OffLine\OFERTA.TXT"
 
                     ' All four exported files must exist, or nothing is looked up and only the
                     ' message is shown.
