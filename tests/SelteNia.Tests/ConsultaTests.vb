@@ -68,4 +68,17 @@ Public Class ConsultaTests
     Sub UnaConsultaFallidaDaUnaTablaVacia()
         Assert.Equal(0, HacerQuery("SELECT * FROM TABLA_QUE_NO_EXISTE", CadenaConex).Rows.Count)
     End Sub
+
+    <Fact>
+    Sub UnTicDelTimer2VuelveLaPantallaALaEspera()
+        Escanear(pantalla, "7590000000017")
+        Assert.Equal("HARINA DE MAIZ 1 KG", pantalla.lblDescripcion.Text)
+        Disparar(pantalla.Timer2, "OnTick", EventArgs.Empty)
+        Assert.False(pantalla.Timer2.Enabled)
+        Assert.Equal("CONSULTE UN ARTICULO", pantalla.lblDescripcion.Text)
+        Assert.Equal("0,00", pantalla.lblTotal.Text)
+        Assert.Equal("0,00", pantalla.lblTotalUsd.Text)
+        Assert.Equal("", pantalla.lblExistencia.Text)
+        Assert.Equal("", pantalla.lblMarca.Text)
+    End Sub
 End Class
