@@ -409,7 +409,7 @@ Partial Public Class frmPos
                                     ' local-format equivalent, and the total is the scaled amount.
                                     lblIva.Text = "" & FormatNumber((0), 2) & " Exento"
                                     If miDataMarca.Rows(0)("EsEmpaque") = False Then
-                                        lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final, 2), FormatNumber(pre_Final / Factor, 2))
+                                        lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_pesado, 2), FormatNumber(precio_pesado / Factor, 2))
                                     Else
                                         lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva, 2), FormatNumber(precio_sin_iva / Factor, 2))
                                     End If
@@ -419,7 +419,7 @@ Partial Public Class frmPos
                                 lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(precio_pesado * Factor, 2), FormatNumber(precio_pesado, 2))
                                 lblIva.Text = "" & FormatNumber((0), 2) & " Exento"
                                 If miDataMarca.Rows(0)("EsEmpaque") = False Then
-                                    lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final, 2), FormatNumber(pre_Final / Factor, 2))
+                                    lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_pesado, 2), FormatNumber(precio_pesado / Factor, 2))
                                 Else
                                     lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva, 2), FormatNumber(precio_sin_iva / Factor, 2))
                                 End If
@@ -557,11 +557,10 @@ Partial Public Class frmPos
                                     sCadenaIva = MyReaderIva.ReadLine()
 
                                     If cod_prod <> "" Then
-                                        ' Unlike the other files, this one matches the code
-                                        ' anywhere in the line rather than a single field. The
-                                        ' percentage is taken from field 2 of the first matching
-                                        ' line.
-                                        If sCadenaIva.IndexOf(cod_prod) <> -1 Then
+                                        ' As in the other files, field 0 holds the product code.
+                                        ' The percentage is taken from field 2 of the first
+                                        ' matching line.
+                                        If sCadenaIva.ToString.Split(";")(0) = cod_prod Then
                                             existe = 1
                                             Dim arrIva() As String = sCadenaIva.ToString.Split(";")
                                             vmonto_iva = arrIva(2)

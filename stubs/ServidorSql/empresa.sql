@@ -32,3 +32,7 @@ INSERT INTO SAPROD VALUES ('P003', 'Arroz 1 kg', 'Del Llano', 'R003', 30, 29, 28
 -- A weighed product, found by Refere, priced by the kilogram, with 16 % tax.
 INSERT INTO SAPROD VALUES ('P004', 'Queso blanco', 'Lacteos', '123456', 200, 190, 180, 5, 4.75, 4.5, 0, 15, 0, 1, 'KG', 'KG');
 INSERT INTO SATAXPRD VALUES ('P004', 'IVA', 16, 1);
+-- Weighed products with no positive tax: one with a 0 % tax row, one with no tax row.
+INSERT INTO SAPROD VALUES ('P005', 'Jamon ahumado', 'Lacteos', '234567', 100, 95, 90, 2.5, 2.4, 2.3, 0, 10, 0, 1, 'KG', 'KG');
+INSERT INTO SATAXPRD VALUES ('P005', 'EX', 0, 1);
+INSERT INTO SAPROD VALUES ('P006', 'Mortadela', 'Lacteos', '345678', 60, 58, 56, 1.5, 1.45, 1.4, 0, 8, 0, 1, 'KG', 'KG');

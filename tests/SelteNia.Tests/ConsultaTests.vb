@@ -58,6 +58,17 @@ Public Class ConsultaTests
     End Sub
 
     <Fact>
+    Sub UnaEtiquetaDePesoSinImpuestoCobraElPesoTambienEnDolares()
+        ' 1,500 kg at 100 with a 0 % tax row, then 2 kg at 60 with no tax row, over a Factor of 40.
+        Escanear(pantalla, "2234567015004")
+        Assert.Equal("150,00", pantalla.lblTotal.Text)
+        Assert.Equal("3,75", pantalla.lblTotalUsd.Text)
+        Escanear(pantalla, "2345678020000")
+        Assert.Equal("120,00", pantalla.lblTotal.Text)
+        Assert.Equal("3,00", pantalla.lblTotalUsd.Text)
+    End Sub
+
+    <Fact>
     Sub UnCodigoDesconocidoNoEstaRegistrado()
         Escanear(pantalla, "9999999999999")
         Assert.Equal("Producto NO registrado...", pantalla.lblDescripcion.Text)

@@ -28,7 +28,7 @@ Public Class OfflineTests
     <Fact>
     Sub UnCodigoAlternoLlevaASuProductoConImpuestoYOferta()
         File.WriteAllText(Path.Combine(carpeta, "OffLine", "SACODBAR.TXT"), "P009;7591111111104" & vbCrLf & "P010;7591111111111" & vbCrLf)
-        File.WriteAllText(Path.Combine(carpeta, "OffLine", "SATAXPRD.TXT"), "P010;IVA;16" & vbCrLf)
+        File.WriteAllText(Path.Combine(carpeta, "OffLine", "SATAXPRD.TXT"), "P0105;IVA;8" & vbCrLf & "P010;IVA;16" & vbCrLf)
         File.WriteAllText(Path.Combine(carpeta, "OffLine", "OFERTA.TXT"), "7591111111111;6;12;90;2099-12-31" & vbCrLf)
         Escanear(pantalla, "7591111111111")
         Assert.Equal("LECHE EN POLVO 400 G", pantalla.lblDescripcion.Text)
