@@ -239,9 +239,10 @@ Partial Public Class frmPos
         base64Logo = GetSetting("Garrarix_Vysor", "Counts", "Logo", "")
         Dim defaultImage As Image
         Dim rutaPorDefecto As String = Path.Combine(System.Environment.CurrentDirectory, "Logo") & Path.DirectorySeparatorChar
-        ' sin-logo.jpg is loaded even when a stored logo exists. It must be in the Logo folder
-        ' under the current working directory, or the load fails.
+        ' sin-logo.jpg is loaded, and let go at once, even when a stored logo exists. It must be in
+        ' the Logo folder under the current working directory, or the load fails.
         defaultImage = Image.FromFile(rutaPorDefecto & "sin-logo.jpg")
+        defaultImage.Dispose()
         Dim nombre As String = ""
         If base64Logo <> "" Then
             PictureBox1.BackgroundImage = Base64ToImage(base64Logo)

@@ -26,6 +26,7 @@ Partial Public Class frmPos
         ' code.
         If (e.KeyChar = Chr(13)) Or (e.KeyChar = Chr(9)) Then
             BuscarDatosSaint()
+            Dim imagenAnterior As Image = Me.PictureBox3.BackgroundImage
             Dim precio_pesado As Double
             Dim miDataMarca As New DataTable
             Dim miDataUpc As New DataTable
@@ -674,6 +675,8 @@ Partial Public Class frmPos
                 End If
                 Timer5.Enabled = True
             End If
+            ' The picture that this lookup replaced is let go.
+            If imagenAnterior IsNot Me.PictureBox3.BackgroundImage Then imagenAnterior.Dispose()
             ' Selecting the text lets the next scan replace the old code instead of appending to
             ' it.
             txtCodProd.SelectAll()

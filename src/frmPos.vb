@@ -100,6 +100,7 @@ Partial Public Class frmPos
             ' can still stop it.
             Application.Exit()
         End If
+        frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -120,6 +121,8 @@ Partial Public Class frmPos
         panelOferta.Visible = False
         Dim varRutaImagenes As String = Path.Combine(Environment.CurrentDirectory, "Imagen")
         If rutaImagenes <> "" Then varRutaImagenes = rutaImagenes
+        Dim imagenAnterior As Image = PictureBox3.BackgroundImage
         PictureBox3.BackgroundImage = Image.FromFile(Path.Combine(varRutaImagenes, "producto-sin-imagen.png"))
+        imagenAnterior.Dispose()
     End Sub
 End Class
