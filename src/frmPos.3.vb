@@ -561,9 +561,9 @@ Partial Public Class frmPos
                                         ' As in the other files, field 0 holds the product code.
                                         ' The percentage is taken from field 2 of the first
                                         ' matching line.
-                                        If sCadenaIva.ToString.Split(";")(0) = cod_prod Then
+                                        Dim arrIva() As String = sCadenaIva.ToString.Split(";")
+                                        If arrIva(0) = cod_prod Then
                                             existe = 1
-                                            Dim arrIva() As String = sCadenaIva.ToString.Split(";")
                                             vmonto_iva = arrIva(2)
                                             If vmonto_iva > 0 Then
                                                 pre_Final2 = pre_Final + ((pre_Final * vmonto_iva) / 100)
