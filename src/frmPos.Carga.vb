@@ -1,5 +1,3 @@
-Imports Newtonsoft.Json
-
 Partial Public Class frmPos
     Inherits System.Windows.Forms.Form
 

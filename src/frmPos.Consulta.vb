@@ -1,5 +1,3 @@
-Imports System.IO
-
 Partial Public Class frmPos
     Inherits Form
 
