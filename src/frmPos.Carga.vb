@@ -67,7 +67,7 @@ Partial Public Class frmPos
 
         ' Without a user code the process ends here. The registry date writes above have already
         ' run.
-        If CStr(CodUsuarioWEB) = "" Then
+        If CodUsuarioWEB = "" Then
             MessageBox.Show("No puede copiar el software, contactenos para activar.",
                             "SAINT", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End
@@ -241,13 +241,11 @@ Partial Public Class frmPos
         ' the Logo folder under the current working directory, or the load fails.
         defaultImage = Image.FromFile(rutaPorDefecto & "sin-logo.jpg")
         defaultImage.Dispose()
-        Dim nombre As String = ""
         If base64Logo <> "" Then
             PictureBox1.BackgroundImage = Base64ToImage(base64Logo)
             PictureBox1.BackgroundImageLayout = ImageLayout.Zoom
         Else
             defaultImage = Image.FromFile(rutaPorDefecto & "sin-logo.jpg")
-            nombre = "sin-logo.jpg"
             PictureBox1.BackgroundImage = defaultImage
             PictureBox1.BackgroundImageLayout = ImageLayout.Zoom
         End If

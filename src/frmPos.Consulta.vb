@@ -29,22 +29,14 @@ Partial Public Class frmPos
             Dim miDataMarca As New DataTable
             Dim miDataUpc As New DataTable
             Dim miDataIva As New DataTable
-            Dim miDataPromo As New DataTable
             Dim miDataOferta As New DataTable
             Dim cod_prod As String = ""
-
-            miDataMarca = New DataTable
-            miDataUpc = New DataTable
-            miDataIva = New DataTable
-            miDataPromo = New DataTable
-            miDataOferta = New DataTable
 
             Timer2.Enabled = True
             Dim precio_usd_sin_iva As Double = 0
             Dim precio1_usd2 As Double = 0
             Dim precio1_usd3 As Double = 0
             Dim precio_sin_iva As Double = 0
-            Dim precio_1 As Double = 0
             ' Offline must be exactly "1" to read the exported text files. Any other value queries
             ' the database.
             If Offline <> "1" Then
@@ -164,7 +156,7 @@ Partial Public Class frmPos
                                 pre_Final2 = pre_Final
                                 If miDataMarca.Rows(0)("EsEmpaque") = False Then
                                     lblPvp.Text = FormatNumber(pre_Final, 2)
-                                    lblIva.Text = "(" & FormatNumber(0, 2) & "%) " & FormatNumber(((0)), 2)
+                                    lblIva.Text = "(" & FormatNumber(0, 2) & "%) " & FormatNumber(0, 2)
                                     lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2 * Factor, 2), FormatNumber(pre_Final2, 2))
                                     lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2, 2), FormatNumber(pre_Final2 / Factor, 2))
                                     lblUnidad.Text = miDataMarca.Rows(0)("Unidad").ToString
@@ -172,7 +164,7 @@ Partial Public Class frmPos
                                 Else
 
                                     lblPvp.Text = FormatNumber(precio_sin_iva, 2)
-                                    lblIva.Text = "(" & FormatNumber(0, 2) & "%) " & FormatNumber(((0)), 2)
+                                    lblIva.Text = "(" & FormatNumber(0, 2) & "%) " & FormatNumber(0, 2)
                                     lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva * Factor, 2), FormatNumber(precio_sin_iva, 2))
                                     lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva, 2), FormatNumber(precio_sin_iva / Factor, 2))
                                     lblUnidad.Text = miDataMarca.Rows(0)("UndEmpaq").ToString
@@ -187,7 +179,7 @@ Partial Public Class frmPos
                             pre_Final2 = miDataMarca.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", ""))
                             If miDataMarca.Rows(0)("EsEmpaque") = False Then
                                 lblPvp.Text = FormatNumber(pre_Final, 2)
-                                lblIva.Text = "(" & FormatNumber(0, 2) & "%) " & FormatNumber(((0)), 2)
+                                lblIva.Text = "(" & FormatNumber(0, 2) & "%) " & FormatNumber(0, 2)
                                 lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2 * Factor, 2), FormatNumber(pre_Final2, 2))
                                 lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2, 2), FormatNumber(pre_Final2 / Factor, 2))
                                 lblUnidad.Text = miDataMarca.Rows(0)("Unidad").ToString
@@ -195,7 +187,7 @@ Partial Public Class frmPos
                             Else
 
                                 lblPvp.Text = FormatNumber(precio_sin_iva, 2)
-                                lblIva.Text = "(" & FormatNumber(0, 2) & "%) " & FormatNumber(((0)), 2)
+                                lblIva.Text = "(" & FormatNumber(0, 2) & "%) " & FormatNumber(0, 2)
                                 lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva * Factor, 2), FormatNumber(precio_sin_iva, 2))
                                 lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva, 2), FormatNumber(precio_sin_iva / Factor, 2))
                                 lblUnidad.Text = miDataMarca.Rows(0)("UndEmpaq").ToString
@@ -295,7 +287,7 @@ Partial Public Class frmPos
                                 pre_Final2 = miDataMarca.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", ""))
                                 If miDataMarca.Rows(0)("EsEmpaque") = False Then
                                     lblPvp.Text = FormatNumber(pre_Final, 2)
-                                    lblIva.Text = FormatNumber((0), 2) & " (" & FormatNumber(0, 2) & "%)"
+                                    lblIva.Text = FormatNumber(0, 2) & " (" & FormatNumber(0, 2) & "%)"
                                     lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2 * Factor, 2), FormatNumber(pre_Final2, 2))
                                     lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2, 2), FormatNumber(pre_Final2 / Factor, 2))
                                     lblUnidad.Text = miDataMarca.Rows(0)("Unidad").ToString
@@ -303,7 +295,7 @@ Partial Public Class frmPos
                                 Else
 
                                     lblPvp.Text = FormatNumber(precio_sin_iva, 2)
-                                    lblIva.Text = FormatNumber((0), 2) & " (" & FormatNumber(0, 2) & "%)"
+                                    lblIva.Text = FormatNumber(0, 2) & " (" & FormatNumber(0, 2) & "%)"
                                     lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva * Factor, 2), FormatNumber(precio_sin_iva, 2))
                                     lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva, 2), FormatNumber(precio_sin_iva / Factor, 2))
                                     lblUnidad.Text = miDataMarca.Rows(0)("UndEmpaq").ToString
@@ -315,7 +307,7 @@ Partial Public Class frmPos
                             pre_Final2 = miDataMarca.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", ""))
                             If miDataMarca.Rows(0)("EsEmpaque") = False Then
                                 lblPvp.Text = FormatNumber(pre_Final, 2)
-                                lblIva.Text = FormatNumber((0), 2) & " (" & FormatNumber(0, 2) & "%)"
+                                lblIva.Text = FormatNumber(0, 2) & " (" & FormatNumber(0, 2) & "%)"
                                 lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2 * Factor, 2), FormatNumber(pre_Final2, 2))
                                 lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2, 2), FormatNumber(pre_Final2 / Factor, 2))
                                 lblUnidad.Text = miDataMarca.Rows(0)("Unidad").ToString
@@ -323,7 +315,7 @@ Partial Public Class frmPos
                             Else
 
                                 lblPvp.Text = FormatNumber(precio_sin_iva, 2)
-                                lblIva.Text = FormatNumber((0), 2) & " (" & FormatNumber(0, 2) & "%)"
+                                lblIva.Text = FormatNumber(0, 2) & " (" & FormatNumber(0, 2) & "%)"
                                 lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva * Factor, 2), FormatNumber(precio_sin_iva, 2))
                                 lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva, 2), FormatNumber(precio_sin_iva / Factor, 2))
                                 lblUnidad.Text = miDataMarca.Rows(0)("UndEmpaq").ToString
@@ -406,7 +398,7 @@ Partial Public Class frmPos
                                     lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(precio_pesado * Factor, 2), FormatNumber(precio_pesado, 2))
                                     ' With no positive tax, the label reads "0,00 Exento" or its
                                     ' local-format equivalent, and the total is the scaled amount.
-                                    lblIva.Text = "" & FormatNumber((0), 2) & " Exento"
+                                    lblIva.Text = FormatNumber(0, 2) & " Exento"
                                     If miDataMarca.Rows(0)("EsEmpaque") = False Then
                                         lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_pesado, 2), FormatNumber(precio_pesado / Factor, 2))
                                     Else
@@ -416,7 +408,7 @@ Partial Public Class frmPos
 
                             Else
                                 lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(precio_pesado * Factor, 2), FormatNumber(precio_pesado, 2))
-                                lblIva.Text = "" & FormatNumber((0), 2) & " Exento"
+                                lblIva.Text = FormatNumber(0, 2) & " Exento"
                                 If miDataMarca.Rows(0)("EsEmpaque") = False Then
                                     lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_pesado, 2), FormatNumber(precio_pesado / Factor, 2))
                                 Else
@@ -469,16 +461,14 @@ Partial Public Class frmPos
 
                             Dim sCadenaCodBar As String
 
-                            Dim vc As Integer = 0
                             While MyReaderCOdBar.Peek <> -1
-                                vc = vc + 1
                                 sCadenaCodBar = MyReaderCOdBar.ReadLine()
                                 If txtCodProd.Text <> "" And sCadenaCodBar <> "" Then
                                     ' SACODBAR.TXT lines are split on ";" and field 1 is compared
                                     ' to the scanned text; field 0 is the product code it leads
                                     ' to. A non-empty line with no ";" throws
                                     ' IndexOutOfRangeException.
-                                    Dim arrCodBarra() As String = sCadenaCodBar.ToString.Split(";")
+                                    Dim arrCodBarra() As String = sCadenaCodBar.Split(";")
                                     If txtCodProd.Text = arrCodBarra(1) Then
                                         existe = 1
 
@@ -501,28 +491,24 @@ Partial Public Class frmPos
 
                             Dim sCadenaProd As String
 
-                            Dim v As Integer = 0
                             While MyReaderProd.Peek <> -1
-                                v = v + 1
                                 sCadenaProd = MyReaderProd.ReadLine()
                                 If cod_prod <> "" And sCadenaProd <> "" Then
                                     ' SAPROD.TXT layout is code in field 0, description in field
                                     ' 1, and the three prices in fields 2 to 4. The first line
                                     ' with that code wins. The prices are converted to Double
                                     ' using the current culture.
-                                    Dim arrProd() As String = sCadenaProd.ToString.Split(";")
+                                    Dim arrProd() As String = sCadenaProd.Split(";")
                                     If cod_prod = arrProd(0) Then
                                         existe = 1
-                                        Dim arrProdo() As String = sCadenaProd.ToString.Split(";")
-                                        cod_prod = arrProd(0)
                                         Dim varMontoPrecio As Double = 0
                                         Dim varMontoPrecio2 As Double = 0
                                         Dim varMontoPrecio3 As Double = 0
-                                        lblDescripcion.Text = arrProdo(1).ToString.ToUpper
+                                        lblDescripcion.Text = arrProd(1).ToUpper
                                         lblDescripcion.ForeColor = Color.Orange
-                                        varMontoPrecio = arrProdo(2)
-                                        varMontoPrecio2 = arrProdo(3)
-                                        varMontoPrecio3 = arrProdo(4)
+                                        varMontoPrecio = arrProd(2)
+                                        varMontoPrecio2 = arrProd(3)
+                                        varMontoPrecio3 = arrProd(4)
                                         ' Settings 1, 2 and 3 pick one of the three price fields.
                                         ' Any other value leaves pre_Final at 0.
                                         If GetSetting("Garrarix_Vysor", "Counts", "Precio", "") = 1 Then
@@ -547,19 +533,17 @@ Partial Public Class frmPos
 
                                 Dim MyReaderIva As StreamReader = New StreamReader(sArchivo3)
                                 Dim sCadenaIva As String
-                                Dim i As Integer = 0
                                 ' vmonto_iva stays 0 when no tax line matches, so the tax label
                                 ' shows 0.
                                 Dim vmonto_iva As Double = 0
                                 While MyReaderIva.Peek <> -1
-                                    i = i + 1
                                     sCadenaIva = MyReaderIva.ReadLine()
 
                                     If cod_prod <> "" Then
                                         ' As in the other files, field 0 holds the product code.
                                         ' The percentage is taken from field 2 of the first
                                         ' matching line.
-                                        Dim arrIva() As String = sCadenaIva.ToString.Split(";")
+                                        Dim arrIva() As String = sCadenaIva.Split(";")
                                         If arrIva(0) = cod_prod Then
                                             existe = 1
                                             vmonto_iva = arrIva(2)
@@ -583,13 +567,11 @@ Partial Public Class frmPos
 
                                 Dim MyReaderOferta As StreamReader = New StreamReader(sArchivo4)
                                 Dim sCadenaOferta As String = ""
-                                Dim m As Integer = 0
                                 Dim varmontoOfer As Double = 0
                                 While MyReaderOferta.Peek <> -1
-                                    m = m + 1
                                     sCadenaOferta = MyReaderOferta.ReadLine()
                                     If cod_prod <> "" And sCadenaOferta <> "" Then
-                                        Dim arrOferta() As String = sCadenaOferta.ToString.Split(";")
+                                        Dim arrOferta() As String = sCadenaOferta.Split(";")
 
                                         ' OFERTA.TXT is keyed on the scanned text in field 0.
                                         ' Field 1 is the low end of the range, field 2 the high
@@ -601,7 +583,7 @@ Partial Public Class frmPos
                                             ' CDate parses the expiry with the current culture. An
                                             ' offer that has already expired still ends the
                                             ' search, but it is not shown.
-                                            If CDate(arrOferta(4).ToString) > Date.Now Then
+                                            If CDate(arrOferta(4)) > Date.Now Then
                                                 Me.panelOferta.Visible = True
                                                 Me.lblOferta.Text = "De " & FormatNumber(arrOferta(1), 0) & " A " & FormatNumber(arrOferta(2), 0)
                                                 ' As in the database branch, a dollar database shows
