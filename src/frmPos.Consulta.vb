@@ -20,9 +20,8 @@ Partial Public Class frmPos
         Dim pre_Final As Double
 
         Dim pre_Final2 As Double
-        ' Enter (13) or Tab (9) ends the scan and runs the lookup. All other keys only edit the
-        ' code.
-        If (e.KeyChar = Chr(13)) Or (e.KeyChar = Chr(9)) Then
+        ' Enter or Tab ends the scan and runs the lookup. All other keys only edit the code.
+        If (e.KeyChar = ControlChars.Cr) Or (e.KeyChar = ControlChars.Tab) Then
             BuscarDatosSaint()
             Dim imagenAnterior As Image = Me.PictureBox3.BackgroundImage
             Dim precio_pesado As Double

@@ -16,7 +16,7 @@ Friend Module Pantalla
     Sub Escanear(pantalla As frmPos, codigo As String)
         Thread.CurrentThread.CurrentCulture = New CultureInfo("es-VE")
         pantalla.txtCodProd.Text = codigo
-        Disparar(pantalla.txtCodProd, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+        Disparar(pantalla.txtCodProd, "OnKeyPress", New KeyPressEventArgs(ControlChars.Cr))
     End Sub
 
     ''' <summary>Runs the action and closes each message box it opens; gives back how many opened.</summary>
