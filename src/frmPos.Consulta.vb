@@ -456,12 +456,12 @@ Partial Public Class frmPos
                         ' An empty scan skips every file. The labels keep the values from the
                         ' previous scan.
                         If txtCodProd.Text <> "" Then
-                            Dim MyReaderCOdBar As StreamReader = New StreamReader(sArchivo2)
+                            Dim MyReaderCodBar As StreamReader = New StreamReader(sArchivo2)
 
                             Dim sCadenaCodBar As String
 
-                            While MyReaderCOdBar.Peek <> -1
-                                sCadenaCodBar = MyReaderCOdBar.ReadLine()
+                            While MyReaderCodBar.Peek <> -1
+                                sCadenaCodBar = MyReaderCodBar.ReadLine()
                                 If txtCodProd.Text <> "" And sCadenaCodBar <> "" Then
                                     ' SACODBAR.TXT lines are split on ";" and field 1 is compared
                                     ' to the scanned text; field 0 is the product code it leads
@@ -476,7 +476,7 @@ Partial Public Class frmPos
                                     End If
                                 End If
                             End While
-                            MyReaderCOdBar.Close()
+                            MyReaderCodBar.Close()
 
                             ' With no barcode line matching, the scanned text is used as the
                             ' product code.

@@ -90,7 +90,7 @@ Partial Public Class frmPos
     ''' Exit needs the permission dialog to end with OK; closing it with the window's close box
     ''' gives Cancel and keeps the screen running.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles cmdSalir.Click
+    Private Sub cmdSalir_Click(sender As Object, e As EventArgs) Handles cmdSalir.Click
         Dim frm As New frmLoginPermiso
         frm.ShowDialog()
 
