@@ -437,15 +437,15 @@ Partial Public Class frmPos
                 Timer5.Enabled = False
 
                 If Directory.Exists(Environment.CurrentDirectory & "\OffLine") = True Then
-                    Dim sArchivo As String = Environment.CurrentDirectory & "\OffLine\SAPROD.TXT"
-                    Dim sArchivo2 As String = Environment.CurrentDirectory & "\OffLine\SACODBAR.TXT"
-                    Dim sArchivo3 As String = Environment.CurrentDirectory & "\OffLine\SATAXPRD.TXT"
+                    Dim sArchivoProd As String = Environment.CurrentDirectory & "\OffLine\SAPROD.TXT"
+                    Dim sArchivoCodBar As String = Environment.CurrentDirectory & "\OffLine\SACODBAR.TXT"
+                    Dim sArchivoIva As String = Environment.CurrentDirectory & "\OffLine\SATAXPRD.TXT"
                     ' One spelling of the folder for all four files: Mono's paths are case-sensitive.
-                    Dim sArchivo4 As String = Environment.CurrentDirectory & "\OffLine\OFERTA.TXT"
+                    Dim sArchivoOferta As String = Environment.CurrentDirectory & "\OffLine\OFERTA.TXT"
 
                     ' All four exported files must exist, or nothing is looked up and only the
                     ' message is shown.
-                    If File.Exists(sArchivo) = False Or File.Exists(sArchivo2) = False Or File.Exists(sArchivo3) = False Or File.Exists(sArchivo4) = False Then
+                    If File.Exists(sArchivoProd) = False Or File.Exists(sArchivoCodBar) = False Or File.Exists(sArchivoIva) = False Or File.Exists(sArchivoOferta) = False Then
 
                         lblDescripcion.Text = "Archivos NO Generados"
                         lblDescripcion.ForeColor = Color.Red
@@ -456,7 +456,7 @@ Partial Public Class frmPos
                         ' An empty scan skips every file. The labels keep the values from the
                         ' previous scan.
                         If txtCodProd.Text <> "" Then
-                            Dim MyReaderCodBar As StreamReader = New StreamReader(sArchivo2)
+                            Dim MyReaderCodBar As StreamReader = New StreamReader(sArchivoCodBar)
 
                             Dim sCadenaCodBar As String
 
@@ -486,7 +486,7 @@ Partial Public Class frmPos
 
                             ' existe is reused, and from here it means the product line was found.
                             existe = 0
-                            Dim MyReaderProd As StreamReader = New StreamReader(sArchivo)
+                            Dim MyReaderProd As StreamReader = New StreamReader(sArchivoProd)
 
                             Dim sCadenaProd As String
 
@@ -530,7 +530,7 @@ Partial Public Class frmPos
                             If existe = 1 Then
                                 existe = 0
 
-                                Dim MyReaderIva As StreamReader = New StreamReader(sArchivo3)
+                                Dim MyReaderIva As StreamReader = New StreamReader(sArchivoIva)
                                 Dim sCadenaIva As String
                                 ' vmonto_iva stays 0 when no tax line matches, so the tax label
                                 ' shows 0.
@@ -564,7 +564,7 @@ Partial Public Class frmPos
                                 End While
                                 MyReaderIva.Close()
 
-                                Dim MyReaderOferta As StreamReader = New StreamReader(sArchivo4)
+                                Dim MyReaderOferta As StreamReader = New StreamReader(sArchivoOferta)
                                 Dim sCadenaOferta As String = ""
                                 Dim varmontoOfer As Double = 0
                                 While MyReaderOferta.Peek <> -1
