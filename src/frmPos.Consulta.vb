@@ -50,27 +50,27 @@ Partial Public Class frmPos
                     miDataMarca = HacerQuery("SELECT * FROM SAPROD WHERE CodProd='" & cod_prod & "' ", CadenaConex)
                     If miDataMarca.Rows.Count > 0 Then
 
-                        Dim varImagenJpg As String = cod_prod & ".png"
-                        Dim varImagenJpg2 As String = cod_prod & ".jpg"
-                        Dim varImagenJpg3 As String = cod_prod & ".jpeg"
+                        Dim varImagenPng As String = cod_prod & ".png"
+                        Dim varImagenJpg As String = cod_prod & ".jpg"
+                        Dim varImagenJpeg As String = cod_prod & ".jpeg"
 
                         ' With no configured image folder, the .png candidate becomes the
                         ' placeholder name. The placeholder then shows whenever it exists, and the
                         ' .jpg and .jpeg candidates are checked only if it is missing.
                         If rutaImagenes = "" Then
-                            varImagenJpg = "producto-sin-imagen.png"
+                            varImagenPng = "producto-sin-imagen.png"
                         End If
 
                         ' The picture is tried as .png, then .jpg, then .jpeg, and the first file
                         ' found wins.
-                        If File.Exists(varRutaImagenes & varImagenJpg) Then
+                        If File.Exists(varRutaImagenes & varImagenPng) Then
+                            Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenPng)
+                            Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
+                        ElseIf File.Exists(varRutaImagenes & varImagenJpg) Then
                             Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenJpg)
                             Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
-                        ElseIf File.Exists(varRutaImagenes & varImagenJpg2) Then
-                            Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenJpg2)
-                            Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
-                        ElseIf File.Exists(varRutaImagenes & varImagenJpg3) Then
-                            Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenJpg3)
+                        ElseIf File.Exists(varRutaImagenes & varImagenJpeg) Then
+                            Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenJpeg)
                             Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
                         Else
                             ' The placeholder must exist in the image folder. Image.FromFile
@@ -220,18 +220,18 @@ Partial Public Class frmPos
                         cod_prod = miDataMarca.Rows(0)("CodProd")
                         ' This branch does not swap in the placeholder for an empty rutaImagenes,
                         ' so product pictures in the default folder are still tried.
-                        Dim varImagenJpg As String = cod_prod & ".png"
-                        Dim varImagenJpg2 As String = cod_prod & ".jpg"
-                        Dim varImagenJpg3 As String = cod_prod & ".jpeg"
+                        Dim varImagenPng As String = cod_prod & ".png"
+                        Dim varImagenJpg As String = cod_prod & ".jpg"
+                        Dim varImagenJpeg As String = cod_prod & ".jpeg"
 
-                        If File.Exists(varRutaImagenes & varImagenJpg) Then
+                        If File.Exists(varRutaImagenes & varImagenPng) Then
+                            Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenPng)
+                            Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
+                        ElseIf File.Exists(varRutaImagenes & varImagenJpg) Then
                             Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenJpg)
                             Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
-                        ElseIf File.Exists(varRutaImagenes & varImagenJpg2) Then
-                            Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenJpg2)
-                            Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
-                        ElseIf File.Exists(varRutaImagenes & varImagenJpg3) Then
-                            Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenJpg3)
+                        ElseIf File.Exists(varRutaImagenes & varImagenJpeg) Then
+                            Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenJpeg)
                             Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
                         Else
                             Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & "producto-sin-imagen.png")
@@ -331,18 +331,18 @@ Partial Public Class frmPos
                         miDataMarca = HacerQuery("SELECT * FROM SAPROD WHERE Refere='" & cod_prod.Replace("'", "''") & "' ", CadenaConex)
                         If miDataMarca.Rows.Count > 0 Then
                             ' Picture names here use the six-character reference, not CodProd.
-                            Dim varImagenJpg As String = cod_prod & ".png"
-                            Dim varImagenJpg2 As String = cod_prod & ".jpg"
-                            Dim varImagenJpg3 As String = cod_prod & ".jpeg"
+                            Dim varImagenPng As String = cod_prod & ".png"
+                            Dim varImagenJpg As String = cod_prod & ".jpg"
+                            Dim varImagenJpeg As String = cod_prod & ".jpeg"
 
-                            If File.Exists(varRutaImagenes & varImagenJpg) Then
+                            If File.Exists(varRutaImagenes & varImagenPng) Then
+                                Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenPng)
+                                Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
+                            ElseIf File.Exists(varRutaImagenes & varImagenJpg) Then
                                 Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenJpg)
                                 Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
-                            ElseIf File.Exists(varRutaImagenes & varImagenJpg2) Then
-                                Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenJpg2)
-                                Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
-                            ElseIf File.Exists(varRutaImagenes & varImagenJpg3) Then
-                                Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenJpg3)
+                            ElseIf File.Exists(varRutaImagenes & varImagenJpeg) Then
+                                Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenJpeg)
                                 Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
                             Else
                                 Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & "producto-sin-imagen.png")
@@ -597,24 +597,24 @@ Partial Public Class frmPos
                                 MyReaderOferta.Close()
 
 
-                                Dim varImagenJpg As String = cod_prod & ".png"
-                                Dim varImagenJpg2 As String = cod_prod & ".jpg"
-                                Dim varImagenJpg3 As String = cod_prod & ".jpeg"
+                                Dim varImagenPng As String = cod_prod & ".png"
+                                Dim varImagenJpg As String = cod_prod & ".jpg"
+                                Dim varImagenJpeg As String = cod_prod & ".jpeg"
 
                                 ' The same placeholder swap as in the barcode branch applies when
                                 ' no image folder is configured.
                                 If rutaImagenes = "" Then
-                                    varImagenJpg = "producto-sin-imagen.png"
+                                    varImagenPng = "producto-sin-imagen.png"
                                 End If
 
-                                If File.Exists(varRutaImagenes & varImagenJpg) Then
+                                If File.Exists(varRutaImagenes & varImagenPng) Then
+                                    Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenPng)
+                                    Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
+                                ElseIf File.Exists(varRutaImagenes & varImagenJpg) Then
                                     Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenJpg)
                                     Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
-                                ElseIf File.Exists(varRutaImagenes & varImagenJpg2) Then
-                                    Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenJpg2)
-                                    Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
-                                ElseIf File.Exists(varRutaImagenes & varImagenJpg3) Then
-                                    Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenJpg3)
+                                ElseIf File.Exists(varRutaImagenes & varImagenJpeg) Then
+                                    Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & varImagenJpeg)
                                     Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
                                 Else
                                     Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & "producto-sin-imagen.png")
