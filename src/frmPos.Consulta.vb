@@ -25,7 +25,7 @@ Partial Public Class frmPos
             BuscarDatosSaint()
             Dim imagenAnterior As Image = Me.PictureBox3.BackgroundImage
             Dim precio_pesado As Double
-            Dim miDataMarca As New DataTable
+            Dim miDataProd As New DataTable
             Dim miDataUpc As New DataTable
             Dim miDataIva As New DataTable
             Dim miDataOferta As New DataTable
@@ -47,8 +47,8 @@ Partial Public Class frmPos
                     ' From here on, queries use the product code from the barcode row, not the
                     ' scanned text.
                     cod_prod = miDataUpc.Rows(0)("CodProd")
-                    miDataMarca = HacerQuery("SELECT * FROM SAPROD WHERE CodProd='" & cod_prod & "' ", CadenaConex)
-                    If miDataMarca.Rows.Count > 0 Then
+                    miDataProd = HacerQuery("SELECT * FROM SAPROD WHERE CodProd='" & cod_prod & "' ", CadenaConex)
+                    If miDataProd.Rows.Count > 0 Then
 
                         Dim varImagenPng As String = cod_prod & ".png"
                         Dim varImagenJpg As String = cod_prod & ".jpg"
@@ -80,10 +80,10 @@ Partial Public Class frmPos
                         End If
                         ' The price column name is "Precio" plus the registry setting. For
                         ' example, a setting of 2 reads column Precio2.
-                        pre_Final = miDataMarca.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", "")) 'precio norma
-                        precio_usd_sin_iva = miDataMarca.Rows(0)("PrecioU")
-                        precio1_usd2 = miDataMarca.Rows(0)("PrecioU2")
-                        precio1_usd3 = miDataMarca.Rows(0)("PrecioU3")
+                        pre_Final = miDataProd.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", "")) 'precio norma
+                        precio_usd_sin_iva = miDataProd.Rows(0)("PrecioU")
+                        precio1_usd2 = miDataProd.Rows(0)("PrecioU2")
+                        precio1_usd3 = miDataProd.Rows(0)("PrecioU3")
                         ' Settings 1, 2 and 3 pick PrecioU, PrecioU2 and PrecioU3 as the package
                         ' price. Any other value leaves precio_sin_iva at 0.
                         If GetSetting("Garrarix_Vysor", "Counts", "Precio", "") = 1 Then
@@ -95,10 +95,10 @@ Partial Public Class frmPos
                         If GetSetting("Garrarix_Vysor", "Counts", "Precio", "") = 3 Then
                             precio_sin_iva = precio1_usd3
                         End If
-                        lblDescripcion.Text = miDataMarca.Rows(0)("Descrip").ToString.ToUpper
+                        lblDescripcion.Text = miDataProd.Rows(0)("Descrip").ToString.ToUpper
                         lblDescripcion.ForeColor = Color.Orange
 
-                        lblMarca.Text = miDataMarca.Rows(0)("Marca").ToString
+                        lblMarca.Text = miDataProd.Rows(0)("Marca").ToString
 
                         ' The offer must be type '0' with measure '1', and its FechaV must not
                         ' have passed. The newest one by NroUnico wins. MontoTotal is the offer
@@ -126,71 +126,71 @@ Partial Public Class frmPos
                                 ' A unit product shows the selected Precio column with Unidad and
                                 ' its plain stock. A package shows the PrecioU column, UndEmpaq,
                                 ' and stock counted in units.
-                                If miDataMarca.Rows(0)("EsEmpaque") = False Then
+                                If miDataProd.Rows(0)("EsEmpaque") = False Then
                                     lblPvp.Text = FormatNumber(pre_Final, 2)
-                                    lblIva.Text = "(" & FormatNumber(miDataIva.Rows(0)("Monto"), 2) & "%) " & FormatNumber(((miDataMarca.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", "")) * miDataIva.Rows(0)("Monto")) / 100), 2)
+                                    lblIva.Text = "(" & FormatNumber(miDataIva.Rows(0)("Monto"), 2) & "%) " & FormatNumber(((miDataProd.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", "")) * miDataIva.Rows(0)("Monto")) / 100), 2)
                                     ' lblTotal is always the local amount. A dollar database
                                     ' multiplies by Factor, while a local one shows the figure as
                                     ' it is. lblTotalUsd does the reverse. For example, 116 with a
                                     ' Factor of 40 in a local database shows 116.00 and 2.90.
                                     lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2 * Factor, 2), FormatNumber(pre_Final2, 2))
                                     lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2, 2), FormatNumber(pre_Final2 / Factor, 2))
-                                    lblUnidad.Text = miDataMarca.Rows(0)("Unidad").ToString
-                                    lblExistencia.Text = FormatNumber(miDataMarca.Rows(0)("Existen"), 0)
+                                    lblUnidad.Text = miDataProd.Rows(0)("Unidad").ToString
+                                    lblExistencia.Text = FormatNumber(miDataProd.Rows(0)("Existen"), 0)
                                 Else
 
                                     lblPvp.Text = FormatNumber(precio_sin_iva, 2)
                                     lblIva.Text = "(" & FormatNumber(miDataIva.Rows(0)("Monto"), 2) & "%) " & FormatNumber(((precio_sin_iva * miDataIva.Rows(0)("Monto")) / 100), 2)
                                     lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber((precio_sin_iva + ((precio_sin_iva * miDataIva.Rows(0)("Monto")) / 100)) * Factor, 2), FormatNumber(precio_sin_iva + ((precio_sin_iva * miDataIva.Rows(0)("Monto")) / 100), 2))
                                     lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva + ((precio_sin_iva * miDataIva.Rows(0)("Monto")) / 100), 2), FormatNumber((precio_sin_iva + ((precio_sin_iva * miDataIva.Rows(0)("Monto")) / 100)) / Factor, 2))
-                                    lblUnidad.Text = miDataMarca.Rows(0)("UndEmpaq").ToString
+                                    lblUnidad.Text = miDataProd.Rows(0)("UndEmpaq").ToString
                                     ' Stock in units is Existen times CantEmpaq plus the loose
                                     ' ExUnidad. For example, 3 packs of 12 plus 5 gives 41. A null
                                     ' CantEmpaq counts as 1 here.
-                                    lblExistencia.Text = FormatNumber((miDataMarca.Rows(0)("Existen") * IIf(IsDBNull(miDataMarca.Rows(0)("CantEmpaq")) = True, 1, miDataMarca.Rows(0)("CantEmpaq"))) + miDataMarca.Rows(0)("ExUnidad"), 0)
+                                    lblExistencia.Text = FormatNumber((miDataProd.Rows(0)("Existen") * IIf(IsDBNull(miDataProd.Rows(0)("CantEmpaq")) = True, 1, miDataProd.Rows(0)("CantEmpaq"))) + miDataProd.Rows(0)("ExUnidad"), 0)
                                 End If
                             Else
                                 ' A tax row with Monto 0 or less leaves the total equal to the
                                 ' base price, and the tax shows as 0.
                                 pre_Final2 = pre_Final
-                                If miDataMarca.Rows(0)("EsEmpaque") = False Then
+                                If miDataProd.Rows(0)("EsEmpaque") = False Then
                                     lblPvp.Text = FormatNumber(pre_Final, 2)
                                     lblIva.Text = "(" & FormatNumber(0, 2) & "%) " & FormatNumber(0, 2)
                                     lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2 * Factor, 2), FormatNumber(pre_Final2, 2))
                                     lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2, 2), FormatNumber(pre_Final2 / Factor, 2))
-                                    lblUnidad.Text = miDataMarca.Rows(0)("Unidad").ToString
-                                    lblExistencia.Text = FormatNumber(miDataMarca.Rows(0)("Existen"), 0)
+                                    lblUnidad.Text = miDataProd.Rows(0)("Unidad").ToString
+                                    lblExistencia.Text = FormatNumber(miDataProd.Rows(0)("Existen"), 0)
                                 Else
 
                                     lblPvp.Text = FormatNumber(precio_sin_iva, 2)
                                     lblIva.Text = "(" & FormatNumber(0, 2) & "%) " & FormatNumber(0, 2)
                                     lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva * Factor, 2), FormatNumber(precio_sin_iva, 2))
                                     lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva, 2), FormatNumber(precio_sin_iva / Factor, 2))
-                                    lblUnidad.Text = miDataMarca.Rows(0)("UndEmpaq").ToString
+                                    lblUnidad.Text = miDataProd.Rows(0)("UndEmpaq").ToString
                                     ' CantEmpaq is multiplied as it is here, with no null check.
-                                    lblExistencia.Text = FormatNumber((miDataMarca.Rows(0)("Existen") * miDataMarca.Rows(0)("CantEmpaq")) + miDataMarca.Rows(0)("ExUnidad"), 0)
+                                    lblExistencia.Text = FormatNumber((miDataProd.Rows(0)("Existen") * miDataProd.Rows(0)("CantEmpaq")) + miDataProd.Rows(0)("ExUnidad"), 0)
                                 End If
 
                             End If
                         Else
                             ' With no percentage tax row, the total is the bare price from the
                             ' selected Precio column.
-                            pre_Final2 = miDataMarca.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", ""))
-                            If miDataMarca.Rows(0)("EsEmpaque") = False Then
+                            pre_Final2 = miDataProd.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", ""))
+                            If miDataProd.Rows(0)("EsEmpaque") = False Then
                                 lblPvp.Text = FormatNumber(pre_Final, 2)
                                 lblIva.Text = "(" & FormatNumber(0, 2) & "%) " & FormatNumber(0, 2)
                                 lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2 * Factor, 2), FormatNumber(pre_Final2, 2))
                                 lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2, 2), FormatNumber(pre_Final2 / Factor, 2))
-                                lblUnidad.Text = miDataMarca.Rows(0)("Unidad").ToString
-                                lblExistencia.Text = FormatNumber(miDataMarca.Rows(0)("Existen"), 0)
+                                lblUnidad.Text = miDataProd.Rows(0)("Unidad").ToString
+                                lblExistencia.Text = FormatNumber(miDataProd.Rows(0)("Existen"), 0)
                             Else
 
                                 lblPvp.Text = FormatNumber(precio_sin_iva, 2)
                                 lblIva.Text = "(" & FormatNumber(0, 2) & "%) " & FormatNumber(0, 2)
                                 lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva * Factor, 2), FormatNumber(precio_sin_iva, 2))
                                 lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva, 2), FormatNumber(precio_sin_iva / Factor, 2))
-                                lblUnidad.Text = miDataMarca.Rows(0)("UndEmpaq").ToString
-                                lblExistencia.Text = FormatNumber((miDataMarca.Rows(0)("Existen") * miDataMarca.Rows(0)("CantEmpaq")) + miDataMarca.Rows(0)("ExUnidad"), 0)
+                                lblUnidad.Text = miDataProd.Rows(0)("UndEmpaq").ToString
+                                lblExistencia.Text = FormatNumber((miDataProd.Rows(0)("Existen") * miDataProd.Rows(0)("CantEmpaq")) + miDataProd.Rows(0)("ExUnidad"), 0)
                             End If
 
                         End If
@@ -215,9 +215,9 @@ Partial Public Class frmPos
                 Else 'EN UPC NO TRAJO NADA
                     ' When no barcode matches, the scanned text is tried as the product code
                     ' itself.
-                    miDataMarca = HacerQuery("SELECT * FROM SAPROD WHERE CodProd='" & txtCodProd.Text.Replace("'", "''") & "' ", CadenaConex)
-                    If miDataMarca.Rows.Count > 0 Then
-                        cod_prod = miDataMarca.Rows(0)("CodProd")
+                    miDataProd = HacerQuery("SELECT * FROM SAPROD WHERE CodProd='" & txtCodProd.Text.Replace("'", "''") & "' ", CadenaConex)
+                    If miDataProd.Rows.Count > 0 Then
+                        cod_prod = miDataProd.Rows(0)("CodProd")
                         ' This branch does not swap in the placeholder for an empty rutaImagenes,
                         ' so product pictures in the default folder are still tried.
                         Dim varImagenPng As String = cod_prod & ".png"
@@ -238,10 +238,10 @@ Partial Public Class frmPos
                             Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
                         End If
 
-                        pre_Final = miDataMarca.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", "")) 'precio_norma
-                        precio_usd_sin_iva = miDataMarca.Rows(0)("PrecioU")
-                        precio1_usd2 = miDataMarca.Rows(0)("PrecioU2")
-                        precio1_usd3 = miDataMarca.Rows(0)("PrecioU3")
+                        pre_Final = miDataProd.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", "")) 'precio_norma
+                        precio_usd_sin_iva = miDataProd.Rows(0)("PrecioU")
+                        precio1_usd2 = miDataProd.Rows(0)("PrecioU2")
+                        precio1_usd3 = miDataProd.Rows(0)("PrecioU3")
                         If GetSetting("Garrarix_Vysor", "Counts", "Precio", "") = 1 Then
                             precio_sin_iva = precio_usd_sin_iva
                         End If
@@ -251,75 +251,75 @@ Partial Public Class frmPos
                         If GetSetting("Garrarix_Vysor", "Counts", "Precio", "") = 3 Then
                             precio_sin_iva = precio1_usd3
                         End If
-                        lblDescripcion.Text = miDataMarca.Rows(0)("Descrip").ToString.ToUpper
+                        lblDescripcion.Text = miDataProd.Rows(0)("Descrip").ToString.ToUpper
                         lblDescripcion.ForeColor = Color.Orange
 
-                        lblMarca.Text = miDataMarca.Rows(0)("Marca").ToString
+                        lblMarca.Text = miDataProd.Rows(0)("Marca").ToString
 
-                        miDataIva = HacerQuery("SELECT * FROM SATAXPRD WHERE CodProd='" & miDataMarca.Rows(0)("CodProd") & "' AND EsPorct=1 ", CadenaConex)
+                        miDataIva = HacerQuery("SELECT * FROM SATAXPRD WHERE CodProd='" & miDataProd.Rows(0)("CodProd") & "' AND EsPorct=1 ", CadenaConex)
                         If miDataIva.Rows.Count > 0 Then
                             If miDataIva.Rows(0)("Monto") > 0 Then
                                 ' Same price-plus-tax rule as the barcode branch. For example, 50
                                 ' with 12 percent gives 56.
-                                pre_Final2 = miDataMarca.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", "")) + ((miDataMarca.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", "")) * miDataIva.Rows(0)("Monto")) / 100)
+                                pre_Final2 = miDataProd.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", "")) + ((miDataProd.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", "")) * miDataIva.Rows(0)("Monto")) / 100)
 
-                                If miDataMarca.Rows(0)("EsEmpaque") = False Then
+                                If miDataProd.Rows(0)("EsEmpaque") = False Then
                                     lblPvp.Text = FormatNumber(pre_Final, 2)
                                     ' This branch formats the tax label as the amount followed by
                                     ' the percentage. The barcode branch puts the percentage
                                     ' first.
-                                    lblIva.Text = FormatNumber(miDataMarca.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", "")) * miDataIva.Rows(0)("Monto") / 100, 2) & " (" & FormatNumber(miDataIva.Rows(0)("Monto"), 2) & "%)"
+                                    lblIva.Text = FormatNumber(miDataProd.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", "")) * miDataIva.Rows(0)("Monto") / 100, 2) & " (" & FormatNumber(miDataIva.Rows(0)("Monto"), 2) & "%)"
                                     lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2 * Factor, 2), FormatNumber(pre_Final2, 2))
                                     lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2, 2), FormatNumber(pre_Final2 / Factor, 2))
-                                    lblUnidad.Text = miDataMarca.Rows(0)("Unidad").ToString
-                                    lblExistencia.Text = FormatNumber(miDataMarca.Rows(0)("Existen"), 0)
+                                    lblUnidad.Text = miDataProd.Rows(0)("Unidad").ToString
+                                    lblExistencia.Text = FormatNumber(miDataProd.Rows(0)("Existen"), 0)
                                 Else
 
                                     lblPvp.Text = FormatNumber(precio_sin_iva, 2)
                                     lblIva.Text = FormatNumber((precio_sin_iva * miDataIva.Rows(0)("Monto") / 100), 2) & " (" & FormatNumber(miDataIva.Rows(0)("Monto"), 2) & "%)"
                                     lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber((precio_sin_iva + ((precio_sin_iva * miDataIva.Rows(0)("Monto")) / 100)) * Factor, 2), FormatNumber(precio_sin_iva + ((precio_sin_iva * miDataIva.Rows(0)("Monto")) / 100), 2))
                                     lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva + ((precio_sin_iva * miDataIva.Rows(0)("Monto")) / 100), 2), FormatNumber((precio_sin_iva + ((precio_sin_iva * miDataIva.Rows(0)("Monto")) / 100)) / Factor, 2))
-                                    lblUnidad.Text = miDataMarca.Rows(0)("UndEmpaq").ToString
-                                    lblExistencia.Text = FormatNumber((miDataMarca.Rows(0)("Existen") * miDataMarca.Rows(0)("CantEmpaq")) + miDataMarca.Rows(0)("ExUnidad"), 0)
+                                    lblUnidad.Text = miDataProd.Rows(0)("UndEmpaq").ToString
+                                    lblExistencia.Text = FormatNumber((miDataProd.Rows(0)("Existen") * miDataProd.Rows(0)("CantEmpaq")) + miDataProd.Rows(0)("ExUnidad"), 0)
                                 End If
                             Else
-                                pre_Final2 = miDataMarca.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", ""))
-                                If miDataMarca.Rows(0)("EsEmpaque") = False Then
+                                pre_Final2 = miDataProd.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", ""))
+                                If miDataProd.Rows(0)("EsEmpaque") = False Then
                                     lblPvp.Text = FormatNumber(pre_Final, 2)
                                     lblIva.Text = FormatNumber(0, 2) & " (" & FormatNumber(0, 2) & "%)"
                                     lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2 * Factor, 2), FormatNumber(pre_Final2, 2))
                                     lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2, 2), FormatNumber(pre_Final2 / Factor, 2))
-                                    lblUnidad.Text = miDataMarca.Rows(0)("Unidad").ToString
-                                    lblExistencia.Text = FormatNumber(miDataMarca.Rows(0)("Existen"), 0)
+                                    lblUnidad.Text = miDataProd.Rows(0)("Unidad").ToString
+                                    lblExistencia.Text = FormatNumber(miDataProd.Rows(0)("Existen"), 0)
                                 Else
 
                                     lblPvp.Text = FormatNumber(precio_sin_iva, 2)
                                     lblIva.Text = FormatNumber(0, 2) & " (" & FormatNumber(0, 2) & "%)"
                                     lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva * Factor, 2), FormatNumber(precio_sin_iva, 2))
                                     lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva, 2), FormatNumber(precio_sin_iva / Factor, 2))
-                                    lblUnidad.Text = miDataMarca.Rows(0)("UndEmpaq").ToString
-                                    lblExistencia.Text = FormatNumber((miDataMarca.Rows(0)("Existen") * miDataMarca.Rows(0)("CantEmpaq")) + miDataMarca.Rows(0)("ExUnidad"), 0)
+                                    lblUnidad.Text = miDataProd.Rows(0)("UndEmpaq").ToString
+                                    lblExistencia.Text = FormatNumber((miDataProd.Rows(0)("Existen") * miDataProd.Rows(0)("CantEmpaq")) + miDataProd.Rows(0)("ExUnidad"), 0)
                                 End If
 
                             End If
                         Else
-                            pre_Final2 = miDataMarca.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", ""))
-                            If miDataMarca.Rows(0)("EsEmpaque") = False Then
+                            pre_Final2 = miDataProd.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", ""))
+                            If miDataProd.Rows(0)("EsEmpaque") = False Then
                                 lblPvp.Text = FormatNumber(pre_Final, 2)
                                 lblIva.Text = FormatNumber(0, 2) & " (" & FormatNumber(0, 2) & "%)"
                                 lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2 * Factor, 2), FormatNumber(pre_Final2, 2))
                                 lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2, 2), FormatNumber(pre_Final2 / Factor, 2))
-                                lblUnidad.Text = miDataMarca.Rows(0)("Unidad").ToString
-                                lblExistencia.Text = FormatNumber(miDataMarca.Rows(0)("Existen"), 0)
+                                lblUnidad.Text = miDataProd.Rows(0)("Unidad").ToString
+                                lblExistencia.Text = FormatNumber(miDataProd.Rows(0)("Existen"), 0)
                             Else
 
                                 lblPvp.Text = FormatNumber(precio_sin_iva, 2)
                                 lblIva.Text = FormatNumber(0, 2) & " (" & FormatNumber(0, 2) & "%)"
                                 lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva * Factor, 2), FormatNumber(precio_sin_iva, 2))
                                 lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva, 2), FormatNumber(precio_sin_iva / Factor, 2))
-                                lblUnidad.Text = miDataMarca.Rows(0)("UndEmpaq").ToString
+                                lblUnidad.Text = miDataProd.Rows(0)("UndEmpaq").ToString
                                 ' A null CantEmpaq counts as 1 here, as in the barcode branch.
-                                lblExistencia.Text = FormatNumber((miDataMarca.Rows(0)("Existen") * IIf(IsDBNull(miDataMarca.Rows(0)("CantEmpaq")) = True, 1, miDataMarca.Rows(0)("CantEmpaq"))) + miDataMarca.Rows(0)("ExUnidad"), 0)
+                                lblExistencia.Text = FormatNumber((miDataProd.Rows(0)("Existen") * IIf(IsDBNull(miDataProd.Rows(0)("CantEmpaq")) = True, 1, miDataProd.Rows(0)("CantEmpaq"))) + miDataProd.Rows(0)("ExUnidad"), 0)
                             End If
                         End If
                     Else 'EN SAPROD NO TRAJO NADA BUSCO SIN LA LETRA INICIAL
@@ -328,8 +328,8 @@ Partial Public Class frmPos
                         ' searches Refere "123456". Codes shorter than two characters give an
                         ' empty reference.
                         cod_prod = Mid(txtCodProd.Text, 2, 6)
-                        miDataMarca = HacerQuery("SELECT * FROM SAPROD WHERE Refere='" & cod_prod.Replace("'", "''") & "' ", CadenaConex)
-                        If miDataMarca.Rows.Count > 0 Then
+                        miDataProd = HacerQuery("SELECT * FROM SAPROD WHERE Refere='" & cod_prod.Replace("'", "''") & "' ", CadenaConex)
+                        If miDataProd.Rows.Count > 0 Then
                             ' Picture names here use the six-character reference, not CodProd.
                             Dim varImagenPng As String = cod_prod & ".png"
                             Dim varImagenJpg As String = cod_prod & ".jpg"
@@ -348,15 +348,15 @@ Partial Public Class frmPos
                                 Me.PictureBox3.BackgroundImage = Image.FromFile(varRutaImagenes & "producto-sin-imagen.png")
                                 Me.PictureBox3.BackgroundImageLayout = ImageLayout.Zoom
                             End If
-                            lblDescripcion.Text = miDataMarca.Rows(0)("Descrip").ToString.ToUpper
+                            lblDescripcion.Text = miDataProd.Rows(0)("Descrip").ToString.ToUpper
                             lblDescripcion.ForeColor = Color.Orange
                             ' The shown unit price is the full selected Precio column. Only the
                             ' totals below use the scaled amount.
-                            pre_Final = miDataMarca.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", ""))
+                            pre_Final = miDataProd.Rows(0)("Precio" & GetSetting("Garrarix_Vysor", "Counts", "Precio", ""))
                             lblPvp.Text = FormatNumber(pre_Final, 2)
-                            lblMarca.Text = miDataMarca.Rows(0)("Marca").ToString
-                            lblUnidad.Text = miDataMarca.Rows(0)("Unidad").ToString
-                            lblExistencia.Text = FormatNumber(miDataMarca.Rows(0)("Existen"), 0)
+                            lblMarca.Text = miDataProd.Rows(0)("Marca").ToString
+                            lblUnidad.Text = miDataProd.Rows(0)("Unidad").ToString
+                            lblExistencia.Text = FormatNumber(miDataProd.Rows(0)("Existen"), 0)
                             ' Characters 8 to 12 of the scanned code are read as a number. CDbl
                             ' throws InvalidCastException if they are not numeric. Mid returns
                             ' fewer characters, or none, when the code is shorter.
@@ -366,9 +366,9 @@ Partial Public Class frmPos
                             ' example, a price of 10 with "01250" gives 12.50.
                             precio_pesado = (pre_Final * (varValorEnPeso / 1000))
 
-                            precio_usd_sin_iva = miDataMarca.Rows(0)("PrecioU")
-                            precio1_usd2 = miDataMarca.Rows(0)("PrecioU2")
-                            precio1_usd3 = miDataMarca.Rows(0)("PrecioU3")
+                            precio_usd_sin_iva = miDataProd.Rows(0)("PrecioU")
+                            precio1_usd2 = miDataProd.Rows(0)("PrecioU2")
+                            precio1_usd3 = miDataProd.Rows(0)("PrecioU3")
                             If GetSetting("Garrarix_Vysor", "Counts", "Precio", "") = 1 Then
                                 precio_sin_iva = precio_usd_sin_iva
                             End If
@@ -379,7 +379,7 @@ Partial Public Class frmPos
                                 precio_sin_iva = precio1_usd3
                             End If
 
-                            miDataIva = HacerQuery("SELECT * FROM SATAXPRD WHERE CodProd='" & miDataMarca.Rows(0)("CodProd") & "' AND EsPorct=1 ", CadenaConex)
+                            miDataIva = HacerQuery("SELECT * FROM SATAXPRD WHERE CodProd='" & miDataProd.Rows(0)("CodProd") & "' AND EsPorct=1 ", CadenaConex)
                             If miDataIva.Rows.Count > 0 Then
                                 If miDataIva.Rows(0)("Monto") > 0 Then
                                     ' Tax is applied to the scaled amount. For example, 12.50 with
@@ -387,7 +387,7 @@ Partial Public Class frmPos
                                     pre_Final2 = precio_pesado + ((precio_pesado * miDataIva.Rows(0)("Monto")) / 100)
                                     lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2 * Factor, 2), FormatNumber(pre_Final2, 2))
                                     lblIva.Text = FormatNumber(((precio_pesado * miDataIva.Rows(0)("Monto")) / 100), 2)
-                                    If miDataMarca.Rows(0)("EsEmpaque") = False Then
+                                    If miDataProd.Rows(0)("EsEmpaque") = False Then
                                         lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(pre_Final2, 2), FormatNumber(pre_Final2 / Factor, 2))
                                     Else
                                         lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva + ((precio_sin_iva * miDataIva.Rows(0)("Monto")) / 100), 2), FormatNumber((precio_sin_iva + ((precio_sin_iva * miDataIva.Rows(0)("Monto")) / 100)) / Factor, 2))
@@ -398,7 +398,7 @@ Partial Public Class frmPos
                                     ' With no positive tax, the label reads "0,00 Exento" or its
                                     ' local-format equivalent, and the total is the scaled amount.
                                     lblIva.Text = FormatNumber(0, 2) & " Exento"
-                                    If miDataMarca.Rows(0)("EsEmpaque") = False Then
+                                    If miDataProd.Rows(0)("EsEmpaque") = False Then
                                         lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_pesado, 2), FormatNumber(precio_pesado / Factor, 2))
                                     Else
                                         lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva, 2), FormatNumber(precio_sin_iva / Factor, 2))
@@ -408,7 +408,7 @@ Partial Public Class frmPos
                             Else
                                 lblTotal.Text = IIf(varEsBdUsd = True, FormatNumber(precio_pesado * Factor, 2), FormatNumber(precio_pesado, 2))
                                 lblIva.Text = FormatNumber(0, 2) & " Exento"
-                                If miDataMarca.Rows(0)("EsEmpaque") = False Then
+                                If miDataProd.Rows(0)("EsEmpaque") = False Then
                                     lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_pesado, 2), FormatNumber(precio_pesado / Factor, 2))
                                 Else
                                     lblTotalUsd.Text = IIf(varEsBdUsd = True, FormatNumber(precio_sin_iva, 2), FormatNumber(precio_sin_iva / Factor, 2))
