@@ -8,10 +8,9 @@ Partial Public Class frmPos
         BuscarDatosSaint()
         CodUsuarioWEB = GetSetting("Garrarix_Vysor", "Counts", "CodUsuarioWEB", "")
         'se crea para buscar la URL de conexión
-        Dim _probeConex As Boolean = BaseDatos.ProbarConexion(CadenaConex)
         ' If the database test fails, UrlWeb is not looked up and the serial is not checked, but
         ' loading goes on.
-        If _probeConex = False Then
+        If BaseDatos.ProbarConexion(CadenaConex) = False Then
             MessageBox.Show("Problemas de Comunicación con la BD. Verifique.",
                             "Informe de Sistemas", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
