@@ -235,7 +235,7 @@ Partial Public Class frmPos
         ' Logo holds the image as base64 text. Empty means the default file is used.
         base64Logo = GetSetting("Garrarix_Vysor", "Counts", "Logo", "")
         Dim defaultImage As Image
-        Dim rutaPorDefecto As String = Path.Combine(System.Environment.CurrentDirectory, "Logo") & Path.DirectorySeparatorChar
+        Dim rutaPorDefecto As String = Path.Combine(Environment.CurrentDirectory, "Logo") & Path.DirectorySeparatorChar
         ' sin-logo.jpg is loaded, and let go at once, even when a stored logo exists. It must be in
         ' the Logo folder under the current working directory, or the load fails.
         defaultImage = Image.FromFile(rutaPorDefecto & "sin-logo.jpg")
